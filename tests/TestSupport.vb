@@ -1,0 +1,57 @@
+''' <summary>
+''' What the tests share: the session values the menu program hands in and known rows in adconfig.
+''' </summary>
+Public MustInherit Class FormTestBase
+    <SetUp> Public Sub SetSessionAndRows()
+        dsnCompType = "MYSQL"
+        dsnCompStr = Environment.GetEnvironmentVariable("ADCONFIG_DSN")
+        sComponentPath = IO.Path.GetDirectoryName(GetType(ADConfig).Assembly.Location)
+        sMenudesc = "Default Configuration"
+        sCompName = "Test Company"
+        scompnameprint = "TEST COMPANY PRINT"
+        sUserId = "tester"
+        sAccess = "1111"
+        sDtFormatMMM = "dd-MMM-yyyy"
+        Sql("truncate table adconfig")
+        Sql("insert into adconfig(ConfigId,PropName,PropType,PropValue,PropDefaValue,iscancel) values " &
+            "(2,'CURRENCY','CHARACTER','PHP','PHP',0),(1,'DECIMALS','NUMERIC','2','2',0),(3,'OLDRATE','NUMERIC','5','5',1)")
+    End Sub
+
+    <TearDown> Public Sub CloseForms()
+        For Each f As Form In OpenForms()
+            f.Close()
+        Next
+    End Sub
+
+    Protected Shared Sub Sql(ByVal statement As String)
+        Assert.AreEqual("", exec_sql(dsnCompType, dsnCompStr, statement), statement)
+    End Sub
+
+    Protected Shared Function Rows(ByVal query As String) As DataTable
+        Return getdata(dsnCompType, dsnCompStr, query)
+    End Function
+
+    Protected Shared Function OpenForms() As List(Of Form)
+        Dim forms As New List(Of Form)
+        For Each f As Form In Application.OpenForms
+            forms.Add(f)
+        Next
+        Return forms
+    End Function
+
+    ''' <summary>The list form as the menu program opens it.</summary>
+    Protected Shared Function OpenList() As ADConfig
+        Dim list As New ADConfig
+        list.Show()
+        Application.DoEvents()
+        Return list
+    End Function
+
+    Protected Shared Function ListedIds(ByVal list As ADConfig) As List(Of Integer)
+        Dim ids As New List(Of Integer)
+        For Each row As DataRowView In CType(list.FindGrid.DataSource, DataView)
+            ids.Add(row("ConfigId"))
+        Next
+        Return ids
+    End Function
+End Class
