@@ -185,12 +185,14 @@ Public Class ADConfigUpd
                 End If
             End If
         End If
-        ' The insert sets only the name and iscancel. The update below fills the other fields,
-        ' matched by propname, so every row with that name gets the same values.
-        mQuery = "Insert Into adconfig(propname,iscancel) "
-        mQuery = mQuery & "Values('" & SqlText(Trim(propname.Text)) & "',"
-        mQuery = mQuery & "0)"
-        mErrMessage = exec_sql(dsnCompType, dsnCompStr, mQuery)
+        ' Adding inserts the name and iscancel first; the update below fills the other fields,
+        ' matched by propname. An edit goes straight to the update.
+        If Val(configid.Text) <= 0 Then
+            mQuery = "Insert Into adconfig(propname,iscancel) "
+            mQuery = mQuery & "Values('" & SqlText(Trim(propname.Text)) & "',"
+            mQuery = mQuery & "0)"
+            mErrMessage = exec_sql(dsnCompType, dsnCompStr, mQuery)
+        End If
         ' If the insert fails, the update is skipped and the form stays open.
         If Len(Trim(mErrMessage)) > 0 Then
             MsgBox(mQuery & " - " & mErrMessage)

@@ -1,7 +1,11 @@
 ''' <summary>
-''' What the tests share: the session values the menu program hands in and known rows in adconfig.
+''' What the tests share: the session values the menu program hands in, known rows in adconfig,
+''' and answering the modal dialogs that a click opens.
 ''' </summary>
 Public MustInherit Class FormTestBase
+    Private dialogTimer As Timer
+    Private handled As List(Of Form)
+
     <SetUp> Public Sub SetSessionAndRows()
         dsnCompType = "MYSQL"
         dsnCompStr = Environment.GetEnvironmentVariable("ADCONFIG_DSN")
@@ -18,6 +22,8 @@ Public MustInherit Class FormTestBase
     End Sub
 
     <TearDown> Public Sub CloseForms()
+        If dialogTimer IsNot Nothing Then dialogTimer.Dispose()
+        dialogTimer = Nothing
         For Each f As Form In OpenForms()
             f.Close()
         Next
@@ -54,4 +60,23 @@ Public MustInherit Class FormTestBase
         Next
         Return ids
     End Function
+
+    ''' <summary>
+    ''' From now on, each modal dialog that opens is handed to handle once, after it shows. The
+    ''' handler runs from the dialog's own message loop, so it may open further dialogs.
+    ''' </summary>
+    Protected Sub OnDialogs(ByVal handle As Action(Of Form))
+        handled = OpenForms()
+        dialogTimer = New Timer With {.Interval = 200}
+        AddHandler dialogTimer.Tick,
+            Sub()
+                Dim forms As List(Of Form) = OpenForms()
+                Dim newest As Form = forms(forms.Count - 1)
+                If Not handled.Contains(newest) Then
+                    handled.Add(newest)
+                    newest.BeginInvoke(handle, newest)
+                End If
+            End Sub
+        dialogTimer.Start()
+    End Sub
 End Class
