@@ -1,3 +1,5 @@
+Imports System.Reflection
+
 ''' <summary>
 ''' What the tests share: the session values the menu program hands in, known rows in adconfig,
 ''' and answering the modal dialogs that a click opens.
@@ -78,5 +80,16 @@ Public MustInherit Class FormTestBase
                 End If
             End Sub
         dialogTimer.Start()
+    End Sub
+
+    ''' <summary>The text of a message box; Mono keeps it in a field of its message box form.</summary>
+    Protected Shared Function MessageText(ByVal box As Form) As String
+        Return box.GetType.GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(box)
+    End Function
+
+    Protected Shared Sub Answer(ByVal box As Form, ByVal buttonText As String)
+        For Each c As Control In box.Controls
+            If TypeOf c Is Button AndAlso c.Text = buttonText Then CType(c, Button).PerformClick()
+        Next
     End Sub
 End Class
