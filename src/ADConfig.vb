@@ -191,6 +191,7 @@ Public Class ADConfig
             With rpt
                 .WebBrowser1.DocumentText = strConv
                 .ShowDialog()
+                .Dispose()
             End With
         End If
     End Sub
@@ -214,6 +215,7 @@ Public Class ADConfig
             ' sSelectedconfigid cleared to 0 just before.
             .configid.Text = "**NEW**"
             .ShowDialog()
+            .Dispose()
         End With
         ' ShowDialog is modal, so the reload runs only after the dialog closes and picks up any
         ' change made there.
@@ -279,9 +281,9 @@ Public Class ADConfig
         dscName = ""
         dscName = "PRODDATE,EXPDATE"
 
-        ' Column lists are checked in this order: drwName (right-aligned, value as is), maxname
+        ' Column lists are checked in this order: drwName (right-aligned, value HTML-encoded), maxname
         ' (right-aligned, number format), dscName (left-aligned, first 10 characters), then
-        ' everything else (left-aligned, value as is).
+        ' everything else (left-aligned, value HTML-encoded).
         drwName = ""
         drwName = "ROWID,CONFIGID,BRANCODE"
         'Create the paragraph section.
@@ -317,7 +319,7 @@ Public Class ADConfig
                             If Len(Trim(FindGrid.Rows(j).Cells(k).Value)) <= 0 Then
                                 html.Append("&nbsp")
                             Else
-                                html.Append(FindGrid.Rows(j).Cells(k).Value)
+                                html.Append(System.Net.WebUtility.HtmlEncode(FindGrid.Rows(j).Cells(k).Value))
                             End If
                         End If
                         html.Append("</td>")
@@ -342,7 +344,7 @@ Public Class ADConfig
                                 html.Append("&nbsp")
                             Else
                                 ' Keeps only the first 10 characters of the value's text.
-                                html.Append(Strings.Left(FindGrid.Rows(j).Cells(k).Value, 10))
+                                html.Append(System.Net.WebUtility.HtmlEncode(Strings.Left(FindGrid.Rows(j).Cells(k).Value, 10)))
                             End If
                         End If
                         html.Append("</td>")
@@ -354,7 +356,7 @@ Public Class ADConfig
                             If Len(Trim(FindGrid.Rows(j).Cells(k).Value)) <= 0 Then
                                 html.Append("&nbsp")
                             Else
-                                html.Append(FindGrid.Rows(j).Cells(k).Value)
+                                html.Append(System.Net.WebUtility.HtmlEncode(FindGrid.Rows(j).Cells(k).Value))
                             End If
                         End If
                         html.Append("</td>")
@@ -413,6 +415,7 @@ Public Class ADConfig
                     With obj
                         .configid.Text = mconfigid
                         .ShowDialog()
+                        .Dispose()
                     End With
                     Call Find_Now()
                 End If

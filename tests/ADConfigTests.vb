@@ -136,6 +136,7 @@ Public Class ADConfigTests
     End Sub
 
     <Test> Public Sub Preview_BuildsReportFromGrid_AndOpensViewer()
+        Sql("insert into adconfig(PropName,PropType,PropValue,PropDefaValue) values ('A<b>&C','CHARACTER','<i>x</i>','x')")
         Dim list As ADConfig = OpenList()
         Dim html As String = GetType(ADConfig).GetMethod("ConvertToHtmlFile", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(list, Nothing)
         StringAssert.Contains("<h5>DEFAULT CONFIGURATION</center></h5>", html)
@@ -146,6 +147,8 @@ Public Class ADConfigTests
         StringAssert.Contains(">DECIMALS</td>", html)
         StringAssert.Contains(">CURRENCY</td>", html)
         StringAssert.DoesNotContain("OLDRATE", html)
+        StringAssert.Contains(">A&lt;b&gt;&amp;C</td>", html)
+        StringAssert.Contains(">&lt;i&gt;x&lt;/i&gt;</td>", html)
         Assert.AreEqual(list.FindGrid.Rows.Count, html.Split({"<tr align='left'"}, StringSplitOptions.None).Length - 1)
         Dim viewer As Form = Nothing
         OnDialogs(Sub(dlg As Form)
