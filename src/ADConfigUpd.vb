@@ -214,10 +214,10 @@ Public Class ADConfigUpd
     End Sub
 
     ''' <summary>
-    ''' Single quotes are doubled for use inside SQL string literals, e.g. it's becomes it''s.
+    ''' Backslashes and single quotes are doubled for use inside SQL string literals, e.g. it's becomes it''s.
     ''' </summary>
     Private Function SqlText(ByVal value As String) As String
-        Return Replace(value, "'", "''")
+        Return Replace(Replace(value, "\", "\\"), "'", "''")
     End Function
 
     Private Sub cmdext_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdExt.Click

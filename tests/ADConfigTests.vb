@@ -93,7 +93,7 @@ Public Class ADConfigTests
                       shown = upd.configid.Text & " " & upd.propname.Text & " " & upd.propvalue.Text
                       locked = upd.propname.ReadOnly AndAlso Not upd.proptype.Enabled AndAlso
                                upd.propdefavalue.ReadOnly AndAlso Not upd.propvalue.ReadOnly
-                      upd.propvalue.Text = "EUR"
+                      upd.propvalue.Text = "C:\Reports"
                       upd.cmdSav.PerformClick()
                       If upd.Visible Then upd.Close()
                   End Sub)
@@ -101,8 +101,8 @@ Public Class ADConfigTests
         Assert.AreEqual("2 CURRENCY PHP", shown)
         Assert.IsTrue(locked)
         Assert.AreEqual(3, Rows("select * from adconfig").Rows.Count)
-        Assert.AreEqual("EUR", Rows("select PropValue from adconfig where ConfigId=2").Rows(0)(0))
-        Assert.AreEqual("EUR", list.FindGrid.Rows(1).Cells("PropValue").Value)
+        Assert.AreEqual("C:\Reports", Rows("select PropValue from adconfig where ConfigId=2").Rows(0)(0))
+        Assert.AreEqual("C:\Reports", list.FindGrid.Rows(1).Cells("PropValue").Value)
     End Sub
 
     <Test> Public Sub DoubleClick_OpensEntryOnlyWhileEditingIsAllowed()
