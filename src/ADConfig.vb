@@ -70,7 +70,7 @@ Public Class ADConfig
         Return nRetValue
     End Function
 
-    Private Sub ICUpdtOP_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub ADConfig_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim copyr As String
         Dim filename As String = ""
         Dim compname As String
@@ -167,7 +167,7 @@ Public Class ADConfig
         Call Find_Now()
     End Sub
 
-    Private Sub OEUpdtSQT_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
+    Private Sub ADConfig_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
     End Sub
     Private Sub cmdPrnt_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Call RefrPrnt(2)
@@ -195,7 +195,7 @@ Public Class ADConfig
             End With
         End If
     End Sub
-    Private Sub cmdext_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdExt.Click
+    Private Sub cmdExt_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdExt.Click
         Me.Close()
     End Sub
 
@@ -229,7 +229,7 @@ Public Class ADConfig
         End If
     End Sub
 
-    Private Sub FindGrid_DoubleClick1(ByVal sender As Object, ByVal e As System.EventArgs) Handles FindGrid.DoubleClick
+    Private Sub FindGrid_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles FindGrid.DoubleClick
     End Sub
 
     Private Function ConvertToHtmlFile() As String
@@ -382,7 +382,7 @@ Public Class ADConfig
         ConvertToHtmlFile = html.ToString
     End Function
 
-    Private Sub FindStr_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FindString.TextChanged
+    Private Sub FindString_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FindString.TextChanged
         Call Find_Now()
     End Sub
 

@@ -66,7 +66,7 @@ Public Class ADConfigUpd
         Return blnWasHandled
     End Function
 
-    Private Sub OEUpdtSQT_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub ADConfigUpd_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         Dim prodversion As String = ""
         Dim sCompFileName As String = Me.[GetType]().Assembly.GetName().Name
@@ -130,7 +130,7 @@ Public Class ADConfigUpd
         End If
     End Sub
 
-    Private Sub cmdsav_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdSav.Click
+    Private Sub cmdSav_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdSav.Click
         misErrors = vbEmpty
 
         Dim mlcldtresp As VariantType
@@ -220,7 +220,7 @@ Public Class ADConfigUpd
         Return Replace(Replace(value, "\", "\\"), "'", "''")
     End Function
 
-    Private Sub cmdext_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdExt.Click
+    Private Sub cmdExt_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdExt.Click
         Me.Close()
     End Sub
 
