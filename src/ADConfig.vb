@@ -36,7 +36,7 @@ Public Class ADConfig
             Case Keys.Enter
                 ' Matches the exact runtime class name, upper-cased. A subclass such as
                 ' MaskedTextBox has its own name and goes to the base handler.
-                Dim strConName As String = Me.ActiveControl.GetType.Name.Trim.ToString.ToUpper
+                Dim strConName As String = Me.ActiveControl.GetType.Name.Trim.ToUpper
                 If strConName = "NumericUpDown".ToUpper Then
                     System.Windows.Forms.SendKeys.Send("{tab}")
                     nRetValue = True
@@ -71,23 +71,22 @@ Public Class ADConfig
     End Function
 
     Private Sub ADConfig_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim copyr As String
+        Dim fileversion As String
         Dim filename As String = ""
         Dim compname As String
 
-        copyr = ""
+        fileversion = ""
         compname = Me.GetType.Assembly.GetName.Name
         filename = compname + ".dll"
-        Dim mycurrentlocation As String = filename
         ' If the assembly file is not found under sComponentPath, the title ends in "Ver. " with
         ' no number.
-        If File.Exists(sComponentPath + "\" + mycurrentlocation) Then
-            Dim vi As Object
-            vi = FileVersionInfo.GetVersionInfo(sComponentPath + "\" + mycurrentlocation)
-            copyr = vi.FileVersion.ToString()
+        If File.Exists(sComponentPath + "\" + filename) Then
+            Dim vi As FileVersionInfo
+            vi = FileVersionInfo.GetVersionInfo(sComponentPath + "\" + filename)
+            fileversion = vi.FileVersion
         End If
 
-        Me.Text = sMenudesc + " @ " + sCompName + " (" + sUserId + ")" + " Ver. " + copyr
+        Me.Text = sMenudesc + " @ " + sCompName + " (" + sUserId + ")" + " Ver. " + fileversion
         ' sAccess is a string of flags by position: 1 add, 2 edit, 3 delete, 4 print. "1101"
         ' allows add, edit and print but not delete. A shorter string makes Mid return "", so that
         ' flag is False.
@@ -99,7 +98,7 @@ Public Class ADConfig
         CurRec = VariantType.Empty
         AddMode = VariantType.Empty
         Me.Tag = sFormpara
-        mCurrDate = Format(Date.Now, sDtFormatMMM).ToString()
+        mCurrDate = Format(Date.Now, sDtFormatMMM)
         Me.KeyPreview = True
         Me.TabControl1.SelectedTab = TabPage1
         ' The enabled state of these buttons is the only gate for add, edit and delete on this
@@ -143,7 +142,6 @@ Public Class ADConfig
         End If
         ' Sorts by the first selected column, ConfigId.
         mFindQuery = mFindQuery + "order by 1 "
-        dtFindHelpData = New DataTable("FindHelpData")
         dtFindHelpData = getdata(dsnCompType, dsnCompStr, mFindQuery)
 
         FindGrid.DataSource = dtFindHelpData.DefaultView
@@ -234,7 +232,6 @@ Public Class ADConfig
 
     Private Function ConvertToHtmlFile() As String
         Dim i, j, k As Integer
-        Dim htmlfilename As String = ""
         Dim html As StringBuilder
         Dim colName As String
         Dim dscName As String
@@ -273,22 +270,18 @@ Public Class ADConfig
 
         html.Append("<center><h5>DEFAULT CONFIGURATION</center></h5>")
 
-        colName = ""
         ' Only grid columns whose upper-cased name occurs in this list are printed. Contains is a
         ' substring test on the whole string, so a column named NAME or CODE would also match.
         colName = "ROWID,CONFIGID,PROPNAME,PROPTYPE,PROPVALUE,PROPDEFAVALUE,BRANCODE"
 
-        dscName = ""
         dscName = "PRODDATE,EXPDATE"
 
         ' Column lists are checked in this order: drwName (right-aligned, value HTML-encoded), maxname
         ' (right-aligned, number format), dscName (left-aligned, first 10 characters), then
         ' everything else (left-aligned, value HTML-encoded).
-        drwName = ""
         drwName = "ROWID,CONFIGID,BRANCODE"
         'Create the paragraph section.
 
-        maxname = ""
         ' "#,#00.00" gives 1234.5 as 1,234.50 and 5 as 05.00. Val reads non-numeric text as 0.
         maxname = "QTY,FREEQTY,RATE,AMOUNT,QTYCONSUMED,FREEQTYCONSUMED"
         html.Append("<p class='ex1'>")
@@ -398,7 +391,6 @@ Public Class ADConfig
         ' This local Double hides the form-level mconfigid of the same name.
         Dim mconfigid As Double
         Dim obj As ADConfigUpd
-        Dim strLocaDesc As String
         If FindGrid.Rows.Count > 0 Then
             If FindGrid.CurrentRow.Index >= 0 Then
                 mconfigid = 0
@@ -410,7 +402,6 @@ Public Class ADConfig
                     ' Set before the dialog opens. Find_Now afterwards moves the value into the
                     ' field and clears it.
                     sSelectedconfigid = mconfigid
-                    strLocaDesc = ""
                     obj = New ADConfigUpd
                     With obj
                         .configid.Text = mconfigid
@@ -437,7 +428,7 @@ Public Class ADConfig
                 End If
                 If mconfigid > 0 Then
                     sSelectedconfigid = mconfigid
-                    mresp = MsgBox(("Are You Sure, Delete this Entry?"), MsgBoxStyle.YesNo, "Question")
+                    mresp = MsgBox("Are You Sure, Delete this Entry?", MsgBoxStyle.YesNo, "Question")
                     If mresp = vbYes Then
                         misErrors = VariantType.Empty
                         mErrMessage = ""
@@ -450,7 +441,7 @@ Public Class ADConfig
                         If Len(Trim(mErrMessage)) > 0 Then
                             misErrors = misErrors + 1
                             txtMessage.Text = mErrMessage
-                            MsgBox(("Cancellation Failed ...... " + Trim(mQuery + " - " + mErrMessage)))
+                            MsgBox("Cancellation Failed ...... " + Trim(mQuery + " - " + mErrMessage))
                             Exit Sub
                         End If
                         MsgBox("Entry Cancelled Seccessfully!")
