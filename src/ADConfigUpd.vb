@@ -19,13 +19,13 @@ Public Class ADConfigUpd
     Protected Overrides Function ProcessCmdKey(ByRef msg As System.Windows.Forms.Message, ByVal keyData As System.Windows.Forms.Keys) As Boolean
         ' Enter pressed in the listed control types is turned into a Tab, so focus moves to the
         ' next field instead of firing the default action.
-        Dim KeyCode As Keys = CInt(msg.WParam.ToInt32())
+        Dim KeyCode As Keys = msg.WParam.ToInt32()
         Dim blnWasHandled As Boolean
 
         Select Case KeyCode
             Case Keys.Enter
                 'Send the TAB key before any other input.
-                Dim ctlType As String = Me.ActiveControl.[GetType]().Name.Trim.ToString.ToUpper
+                Dim ctlType As String = Me.ActiveControl.GetType().Name.Trim.ToUpper
                 Select Case ctlType
                     Case "NumericUpDown".ToUpper
                         SendKeys.Send("{tab}")
@@ -68,46 +68,46 @@ Public Class ADConfigUpd
 
     Private Sub ADConfigUpd_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
-        Dim prodversion As String = ""
-        Dim sCompFileName As String = Me.[GetType]().Assembly.GetName().Name
+        Dim fileversion As String = ""
+        Dim sCompFileName As String = Me.GetType().Assembly.GetName().Name
 
         sCompFileName = sCompFileName & ".dll"
         ' The version appears in the title only if a DLL named after this assembly exists in
         ' sComponentPath; otherwise it stays blank.
         If File.Exists(sComponentPath & "\" & sCompFileName) Then
-            Dim fvi As Object = FileVersionInfo.GetVersionInfo(sComponentPath & "\" & sCompFileName)
+            Dim fvi As FileVersionInfo = FileVersionInfo.GetVersionInfo(sComponentPath & "\" & sCompFileName)
 
-            prodversion = fvi.FileVersion.ToString
+            fileversion = fvi.FileVersion
         End If
 
 
-        Me.Text = sMenudesc & " @ " & sCompName & " (" & sUserId & ") " & "Ver. " & prodversion
+        Me.Text = sMenudesc & " @ " & sCompName & " (" & sUserId & ") " & "Ver. " & fileversion
 
         AddMode = vbNull
         ' The caller must set configid.Text before the form loads. An empty or non-numeric id
         ' gives Val 0, so no row matches and the form opens for adding.
         mQuery = "Select * from adconfig where configid=" & Val(configid.Text) & " "
-        Dim tblx As DataTable = getdata(dsnCompType, dsnCompStr, mQuery)
+        Dim dtConfig As DataTable = getdata(dsnCompType, dsnCompStr, mQuery)
 
-        If tblx.Rows.Count >= 1 Then
+        If dtConfig.Rows.Count >= 1 Then
             ' A null or non-positive iscancel means not cancelled; any positive value shows the
             ' CANCELLED label.
-            isCancel.Visible = IIf(IsDBNull(tblx.Rows(0)("iscancel")) = True, False, IIf(tblx.Rows(0)("iscancel") <= 0, False, True))
-            If IsDBNull(tblx.Rows(0)("propname")) = True Then
+            isCancel.Visible = IIf(IsDBNull(dtConfig.Rows(0)("iscancel")) = True, False, IIf(dtConfig.Rows(0)("iscancel") <= 0, False, True))
+            If IsDBNull(dtConfig.Rows(0)("propname")) = True Then
             Else
-                propname.Text = Trim(tblx.Rows(0)("propname"))
+                propname.Text = Trim(dtConfig.Rows(0)("propname"))
             End If
-            If IsDBNull(tblx.Rows(0)("proptype")) = True Then
+            If IsDBNull(dtConfig.Rows(0)("proptype")) = True Then
             Else
-                proptype.Text = Trim(tblx.Rows(0)("proptype"))
+                proptype.Text = Trim(dtConfig.Rows(0)("proptype"))
             End If
-            If IsDBNull(tblx.Rows(0)("propvalue")) = True Then
+            If IsDBNull(dtConfig.Rows(0)("propvalue")) = True Then
             Else
-                propvalue.Text = Trim(tblx.Rows(0)("propvalue"))
+                propvalue.Text = Trim(dtConfig.Rows(0)("propvalue"))
             End If
-            If IsDBNull(tblx.Rows(0)("propdefavalue")) = True Then
+            If IsDBNull(dtConfig.Rows(0)("propdefavalue")) = True Then
             Else
-                propdefavalue.Text = Trim(tblx.Rows(0)("propdefavalue"))
+                propdefavalue.Text = Trim(dtConfig.Rows(0)("propdefavalue"))
             End If
         End If
         ' An id of 0 or less means adding, so every field is editable. An existing entry allows
@@ -133,27 +133,22 @@ Public Class ADConfigUpd
     Private Sub cmdSav_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdSav.Click
         misErrors = vbEmpty
 
-        Dim mlcldtresp As VariantType
-        Dim mlacctresp As VariantType
-        Dim mlnextresp As VariantType
-        Dim mlglresp As VariantType
-
         ' Each check runs only while misErrors is still 0, so only the first empty field is
         ' reported, in the order name, value, type, default.
         If misErrors <= 0 And Len(Trim(propname.Text)) <= 0 Then
-            mlcldtresp = MsgBox("Invalid Property Name!", MsgBoxStyle.OkOnly, "WARNING")
+            MsgBox("Invalid Property Name!", MsgBoxStyle.OkOnly, "WARNING")
             misErrors = misErrors + 1
         End If
         If misErrors <= 0 And Len(Trim(propvalue.Text)) <= 0 Then
-            mlacctresp = MsgBox("Invalid Property Value!", MsgBoxStyle.OkOnly, "WARNING")
+            MsgBox("Invalid Property Value!", MsgBoxStyle.OkOnly, "WARNING")
             misErrors = misErrors + 1
         End If
         If misErrors <= 0 And Len(Trim(proptype.Text)) <= 0 Then
-            mlnextresp = MsgBox("Invalid Property Type!", MsgBoxStyle.OkOnly, "WARNING")
+            MsgBox("Invalid Property Type!", MsgBoxStyle.OkOnly, "WARNING")
             misErrors = misErrors + 1
         End If
         If misErrors <= 0 And Len(Trim(propdefavalue.Text)) <= 0 Then
-            mlglresp = MsgBox("Invalid Property Default Value!", MsgBoxStyle.OkOnly, "WARNING")
+            MsgBox("Invalid Property Default Value!", MsgBoxStyle.OkOnly, "WARNING")
             misErrors = misErrors + 1
         End If
 
@@ -170,14 +165,12 @@ Public Class ADConfigUpd
         If Val(configid.Text) <= 0 Then
             'proceed if adding only - to check if property name already exist.
             mQuery = "select * from adconfig where propname='" & SqlText(Trim(propname.Text)) & "' "
-            Dim mCurrbalance As Double = 0.0
-            Dim dtCustomer As New DataTable
-            dtCustomer = getdataseq(dsnCompType, dsnCompStr, mQuery)
-            If dtCustomer.Rows.Count <= 0 Then
+            Dim dtExisting As DataTable = getdataseq(dsnCompType, dsnCompStr, mQuery)
+            If dtExisting.Rows.Count <= 0 Then
                 'skip - new record
             Else
                 ' A matching row whose configid is null is not counted as a duplicate.
-                If IsDBNull(dtCustomer.Rows(0)("configid")) Then
+                If IsDBNull(dtExisting.Rows(0)("configid")) Then
                     'skip - new record.
                 Else
                     MsgBox("Invalid Property Name, it already exist, please edit instead of Add New")
