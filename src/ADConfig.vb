@@ -138,7 +138,7 @@ Public Class ADConfig
             ' Backslashes are doubled before quotes so the text stays inside the MySQL string
             ' literal, e.g. ab'c\d becomes ab''c\\d. % and _ are left as typed and act as LIKE
             ' wildcards. An empty search lists every active entry.
-            mFindQuery = mFindQuery + "and a.PropName like '%" + Replace(Replace(Trim(FindString.Text), "\", "\\"), "'", "''") + "%' "
+            mFindQuery = mFindQuery + "and a.PropName like '%" + SqlText(Trim(FindString.Text)) + "%' "
         End If
         ' Sorts by the first selected column, ConfigId.
         mFindQuery = mFindQuery + "order by 1 "

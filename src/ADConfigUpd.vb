@@ -206,13 +206,6 @@ Public Class ADConfigUpd
         End If
     End Sub
 
-    ''' <summary>
-    ''' Backslashes and single quotes are doubled for use inside SQL string literals, e.g. it's becomes it''s.
-    ''' </summary>
-    Private Function SqlText(ByVal value As String) As String
-        Return Replace(Replace(value, "\", "\\"), "'", "''")
-    End Function
-
     Private Sub cmdExt_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdExt.Click
         Me.Close()
     End Sub

@@ -51,4 +51,11 @@ Public Module ModGlobal
             Return ex.Message
         End Try
     End Function
+
+    ''' <summary>
+    ''' Backslashes and single quotes are doubled for use inside SQL string literals, e.g. it's becomes it''s.
+    ''' </summary>
+    Friend Function SqlText(ByVal value As String) As String
+        Return Replace(Replace(value, "\", "\\"), "'", "''")
+    End Function
 End Module
